@@ -286,7 +286,7 @@ fast:
         End With
         Return FormatSize(Bytes)
     End Function
-    Public Function GetFileSize(ByVal FilePath As String) As Long
+    Public Function GetFileSize(ByVal FilePath As String) As String
         Dim oFileInfo As New System.IO.FileInfo(FilePath)
         Dim Bytes As Long = oFileInfo.Length
         Return FormatSize(Bytes)

@@ -150,7 +150,7 @@ Partial Public Class BatchMediaInfoSupporter
     ''' Width 0 hides the column. The index must match the subitem order in UpdateListview, and the
     ''' same applies to the handlers below.
     ''' </summary>
-    Private Sub CheckBox_Format_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_Format_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_Format.CheckedChanged
         If CheckBox_Format.Checked = False Then
             ListView1.Columns(1).Width = 0
         Else
@@ -158,7 +158,7 @@ Partial Public Class BatchMediaInfoSupporter
         End If
         AutoResizeColumns()
     End Sub
-    Private Sub CheckBox_Codec_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_Codec_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_Codec.CheckedChanged
         If CheckBox_Codec.Checked = False Then
             ListView1.Columns(2).Width = 0
         Else
@@ -166,7 +166,7 @@ Partial Public Class BatchMediaInfoSupporter
         End If
         AutoResizeColumns()
     End Sub
-    Private Sub CheckBox_Duration_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_Duration_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_Duration.CheckedChanged
         If CheckBox_Duration.Checked = False Then
             ListView1.Columns(3).Width = 0
         Else
@@ -174,7 +174,7 @@ Partial Public Class BatchMediaInfoSupporter
         End If
         AutoResizeColumns()
     End Sub
-    Private Sub CheckBox_Bitrate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_Bitrate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_Bitrate.CheckedChanged
         If CheckBox_Bitrate.Checked = False Then
             ListView1.Columns(4).Width = 0
         Else
@@ -182,7 +182,7 @@ Partial Public Class BatchMediaInfoSupporter
         End If
         AutoResizeColumns()
     End Sub
-    Private Sub CheckBox_FrameSize_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_FrameSize_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_FrameSize.CheckedChanged
         If CheckBox_FrameSize.Checked = False Then
             ListView1.Columns(5).Width = 0
         Else
@@ -190,7 +190,7 @@ Partial Public Class BatchMediaInfoSupporter
         End If
         AutoResizeColumns()
     End Sub
-    Private Sub CheckBox_FrameRate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_FrameRate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_FrameRate.CheckedChanged
         If CheckBox_FrameRate.Checked = False Then
             ListView1.Columns(6).Width = 0
         Else
@@ -198,7 +198,7 @@ Partial Public Class BatchMediaInfoSupporter
         End If
         AutoResizeColumns()
     End Sub
-    Private Sub CheckBox_AspectRatio_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_AspectRatio_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_AspectRatio.CheckedChanged
         If CheckBox_AspectRatio.Checked = False Then
             ListView1.Columns(7).Width = 0
         Else
@@ -206,7 +206,7 @@ Partial Public Class BatchMediaInfoSupporter
         End If
         AutoResizeColumns()
     End Sub
-    Private Sub CheckBox_Channel_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_Channel_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_Channel.CheckedChanged
         If CheckBox_Channel.Checked = False Then
             ListView1.Columns(8).Width = 0
         Else
@@ -214,7 +214,7 @@ Partial Public Class BatchMediaInfoSupporter
         End If
         AutoResizeColumns()
     End Sub
-    Private Sub CheckBox_SampleRate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_SampleRate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_SampleRate.CheckedChanged
         If CheckBox_SampleRate.Checked = False Then
             ListView1.Columns(9).Width = 0
         Else
@@ -222,7 +222,7 @@ Partial Public Class BatchMediaInfoSupporter
         End If
         AutoResizeColumns()
     End Sub
-    Private Sub CheckBox_FileSize_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CheckBox_FileSize_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_FileSize.CheckedChanged
         If CheckBox_FileSize.Checked = False Then
             ListView1.Columns(10).Width = 0
         Else
@@ -349,7 +349,7 @@ Partial Public Class BatchMediaInfoSupporter
     ''' On Error Resume Next skips any failing statement and carries on with the next one. GetName
     ''' and GetHash stop the process themselves with End.
     ''' </summary>
-    Private Sub BatchMediaInfoSupporter_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BatchMediaInfoSupporter_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         On Error Resume Next
         GetName()
         GetHash()
@@ -463,7 +463,7 @@ Partial Public Class BatchMediaInfoSupporter
     ''' <summary>
     ''' Runs after the form is visible, so the licence dialog appears over the main window.
     ''' </summary>
-    Private Sub BatchMediaInfoSupporter_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BatchMediaInfoSupporter_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
         ExportFiles()
         LoadLic()
     End Sub
@@ -526,7 +526,7 @@ Partial Public Class BatchMediaInfoSupporter
         My.Forms.ReadmeLic.Text = "License"
         My.Forms.ReadmeLic.ShowDialog()
     End Sub
-    Private Sub Timer_FadeIn_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer_FadeIn_Tick(sender As Object, e As EventArgs) Handles Timer_FadeIn.Tick
         FadeInForm(Me)
     End Sub
 
@@ -543,7 +543,7 @@ Partial Public Class BatchMediaInfoSupporter
         End If
 
     End Sub
-    Private Sub Button_Default_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button_Default_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Default.Click
         ' Comma-separated, without dots, matching the form that FixExtensions compares against.
         TextBox_Extensions.Text = "3g2,3gp,asf,avi,dpg,flv,mkv,mov,mp4,mpg,mpeg,ogm,rm,wmv,aac,ac3,acm,amr,amr,flac,m2ts,m4a,mka,mp2,mp3,mpa,ogg,ra,ts,wav,webm,wma"
     End Sub
@@ -553,7 +553,7 @@ Partial Public Class BatchMediaInfoSupporter
     ''' Substring(2) removes it, so both indicators must stay exactly two characters long.
     ''' </summary>
     Private Sub lvwBooks_ColumnClick(ByVal sender As Object, _
-            ByVal e As ColumnClickEventArgs)
+            ByVal e As ColumnClickEventArgs) Handles ListView1.ColumnClick
 
         ' Get the new sorting column.
         Dim new_sorting_column As ColumnHeader = ListView1.Columns(e.Column)

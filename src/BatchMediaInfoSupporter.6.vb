@@ -10,8 +10,6 @@ Partial Public Class BatchMediaInfoSupporter
         On Error Resume Next
         Dim mFile As String
 
-        Call Getxyz()
-
         mFile = My.Application.Info.DirectoryPath & "\BatchMediaInfoSupporter.ini"
 
         ' Each key is the control's Name, so renaming a control in the designer leaves its saved

@@ -30,6 +30,15 @@ Partial Public Class BatchMediaInfoSupporter
     Public AllFiles As Boolean = False
     Public OnlyTheseExt As Boolean = False
 
+    'Settings dialog values
+    Public SettingsEsc As Boolean = False
+    Public IncludeIndex As Integer
+    Public OverwriteIndex As Integer
+    Public ExtensionsIndex As Integer
+    Public SkipSavingIndex As Integer
+    Public ExcludeExtensions As Boolean = False
+    Public SaveToTheSamePath As Boolean = False
+
 #End Region
 
 #Region "Variables"
