@@ -19,12 +19,15 @@ Public Class MediaInfo
     Private Declare Ansi Function MediaInfoA_New Lib "MediaInfo.dll" () As IntPtr
     Private Declare Ansi Function MediaInfoA_Open Lib "MediaInfo.dll" (ByVal Handle As IntPtr, ByVal FileName As String) As UIntPtr
     Private Declare Ansi Function MediaInfoA_Get Lib "MediaInfo.dll" (ByVal Handle As IntPtr, ByVal StreamKind As StreamKind, ByVal StreamNumber As UIntPtr, ByVal Parameter As String, ByVal KindOfInfo As InfoKind, ByVal KindOfSearch As InfoKind) As IntPtr
+    Private Declare Ansi Function MediaInfoA_Option Lib "MediaInfo.dll" (ByVal Handle As IntPtr, ByVal OptionName As String, ByVal Value As String) As IntPtr
     Private Declare Ansi Function MediaInfoA_Count_Get Lib "MediaInfo.dll" (ByVal Handle As IntPtr, ByVal StreamKind As StreamKind, ByVal StreamNumber As UIntPtr) As UIntPtr
 
     Private Handle As IntPtr
 
     Public Sub New()
         Handle = MediaInfoA_New()
+        ' Fields such as "Codec" are given only in the library's legacy mode.
+        MediaInfoA_Option(Handle, "Legacy", "1")
     End Sub
 
     ''' <summary>

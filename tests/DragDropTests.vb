@@ -1,0 +1,64 @@
+Public Class DragDropTests
+
+    <Fact>
+    Public Sub ProcessDirectoryCollectsTheFilesOfEachMode()
+        Dim Folder As String = NewFolder()
+        Directory.CreateDirectory(Path.Combine(Folder, "sub"))
+        For Each Name As String In {"a.mp3", "b.MKV", "c.txt", "sub\d.wav", "sub\e.avi"}
+            File.WriteAllText(Path.Combine(Folder, Name.Replace("\", Path.DirectorySeparatorChar)), "x")
+        Next
+        Dim Expected As String()() = {
+            New String() {"a.mp3", "b.MKV", "d.wav", "e.avi"},
+            New String() {"a.mp3", "d.wav"},
+            New String() {"b.MKV", "e.avi"},
+            New String() {"a.mp3", "b.MKV", "c.txt", "d.wav", "e.avi"},
+            New String() {"c.txt", "d.wav"}}
+        For Mode As Integer = 0 To 4
+            Dim Form As New BatchMediaInfoSupporter()
+            Form.ComboBox_DragDrop.SelectedIndex = Mode
+            Form.TextBox_Extensions.Text = "txt,wav"
+            Form.ProcessDirectory(Folder)
+            Assert.Equal(Expected(Mode), Dropped(Form))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub DragDropModeSetsItsFlagAndTheExtensionBox()
+        Dim Form As New BatchMediaInfoSupporter()
+        For Mode As Integer = 0 To 4
+            Form.ComboBox_DragDrop.SelectedIndex = Mode
+            Assert.Equal({Mode = 0, Mode = 1, Mode = 2, Mode = 3, Mode = 4}, {Form.AudiosVideos, Form.AudiosOnly, Form.VideosOnly, Form.AllFiles, Form.OnlyTheseExt})
+            Assert.Equal(Mode = 4, Form.TextBox_Extensions.Enabled)
+            Assert.Equal(Mode = 4, Form.Button_Default.Enabled)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub DefaultButtonPutsTheExtensionListBack()
+        Dim Form As New BatchMediaInfoSupporter()
+        Dim DefaultList As String = Form.TextBox_Extensions.Text
+        Form.TextBox_Extensions.Text = "xyz"
+        Click(Form.Button_Default)
+        Assert.Equal(DefaultList, Form.TextBox_Extensions.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ExtensionBoxTakesOnlyLettersDigitsCommaAndBackspace()
+        Dim Form As New BatchMediaInfoSupporter()
+        For Each Key As Char In "aZ7," & vbBack & ". ;"
+            Dim Press As New KeyPressEventArgs(Key)
+            Raise(Form.TextBox_Extensions, "OnKeyPress", Press)
+            Assert.Equal(".; ".Contains(Key), Press.Handled)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub FileAlreadyListedIsSkipped()
+        Dim Form As New BatchMediaInfoSupporter()
+        CType(FieldOf(Form, "DroppedList"), ListBox).Items.AddRange({DataFile("tone.mp3"), DataFile("tone.mp3")})
+        Raise(Form, "BackgroundWorker_GettingMediaInfos_DoWork", Form, New ComponentModel.DoWorkEventArgs(Nothing))
+        Assert.Equal(1, Form.ListView1.Items.Count)
+        Assert.Equal("File is already added in the list!", Form.TextBox_Info.Text)
+    End Sub
+
+End Class
