@@ -32,9 +32,7 @@ Public Class ColumnTests
 
     <Fact>
     Public Sub HeaderClicksSortAscendingThenDescending()
-        Dim Form As New BatchMediaInfoSupporter()
-        ' The list of the shown window has its handle; Mono sorts only a list that has one.
-        Assert.NotEqual(IntPtr.Zero, Form.ListView1.Handle)
+        Dim Form As BatchMediaInfoSupporter = FormWithList()
         For Each Values As String() In {New String() {"b.mp3", "10"}, New String() {"c.mp3", "9"}, New String() {"a.mp3", "100"}}
             Form.UpdateListview("/media/" & Values(0), "MPEG Audio", "", "", Values(1), "", "", "", "", "", "", "AUDIO")
         Next

@@ -16,6 +16,16 @@ Module TestHelpers
         Return Folder
     End Function
 
+    ''' <summary>
+    ''' The form, never shown, with the handle that its list has in the shown window: Mono sorts and
+    ''' selects rows only in a list that has one.
+    ''' </summary>
+    Public Function FormWithList() As BatchMediaInfoSupporter
+        Dim Form As New BatchMediaInfoSupporter()
+        Assert.NotEqual(IntPtr.Zero, Form.ListView1.Handle)
+        Return Form
+    End Function
+
     Public Function Raise(ByVal Target As Object, ByVal MethodName As String, ByVal ParamArray Args() As Object) As Object
         Dim Method As MethodInfo = Nothing
         Dim T As Type = Target.GetType()
@@ -48,13 +58,14 @@ Module TestHelpers
     End Function
 
     ''' <summary>
-    ''' Runs Answer on the next modal dialog of this thread, once it is open.
+    ''' Runs Answer on the next modal dialog of this thread (with that title, where one is given),
+    ''' once it is open.
     ''' </summary>
-    Public Sub WhenDialogOpens(ByVal Answer As Action(Of Form))
+    Public Sub WhenDialogOpens(ByVal Answer As Action(Of Form), Optional ByVal Title As String = Nothing)
         Dim Poll As New Timer With {.Interval = 100}
         AddHandler Poll.Tick, Sub()
                                   For Each Open As Form In Application.OpenForms
-                                      If Open.Modal Then
+                                      If Open.Modal AndAlso Open.Visible AndAlso (Title Is Nothing OrElse Open.Text = Title) Then
                                           Poll.Stop()
                                           Answer(Open)
                                           Exit For

@@ -1,0 +1,60 @@
+Public Class RowActionTests
+
+    Private Function ListedForm() As BatchMediaInfoSupporter
+        Dim Form As BatchMediaInfoSupporter = FormWithList()
+        Dim Unknown As String = Path.Combine(NewFolder(), "notes.xyz")
+        File.WriteAllText(Unknown, "plain words")
+        For Each FilePath As String In {DataFile("tone.mp3"), DataFile("clip.mkv"), Unknown}
+            Form.GetMediaInfo(FilePath)
+        Next
+        Return Form
+    End Function
+
+    Private Sub Answer(ByVal Button As String)
+        WhenDialogOpens(Sub(Dialog) ClickButton(Dialog, Button))
+    End Sub
+
+    <Fact>
+    Public Sub ControlASelectsAllRows()
+        Dim Form As BatchMediaInfoSupporter = ListedForm()
+        PressKey(Form, Keys.Control Or Keys.A)
+        Assert.Equal(3, Form.ListView1.SelectedItems.Count)
+    End Sub
+
+    <Fact>
+    Public Sub RemoveSelectedLowersTheCountsOfItsKind()
+        Dim Form As BatchMediaInfoSupporter = ListedForm()
+        Form.ListView1.Items(1).Selected = True
+        Answer("No")
+        Click(Form.RemoveFromListToolStripMenuItem)
+        Assert.Equal(3, Form.ListView1.Items.Count)
+        Answer("Yes")
+        Click(Form.RemoveFromListToolStripMenuItem)
+        Assert.Equal({"tone.mp3", "notes.xyz"}, {Form.ListView1.Items(0).Text, Form.ListView1.Items(1).Text})
+        Assert.Equal("[ Done ]  -  Overall: (2)  -  Audios: (1) Videos: (0)  -  Known Format: (1) UnKnown Format: (1)", Form.TextBox_Info.Text)
+    End Sub
+
+    <Fact>
+    Public Sub DeleteKeyRemovesAndTheLastRowResetsTheCounts()
+        Dim Form As BatchMediaInfoSupporter = FormWithList()
+        Form.GetMediaInfo(DataFile("tone.mp3"))
+        Form.ListView1.Items(0).Selected = True
+        Answer("Yes")
+        PressKey(Form, Keys.Delete)
+        Assert.Equal(0, Form.ListView1.Items.Count)
+        Assert.Equal("...", Form.TextBox_Info.Text)
+        Form.GetMediaInfo(DataFile("clip.mkv"))
+        Assert.Equal(1, FieldOf(Form, "mValid"))
+    End Sub
+
+    <Fact>
+    Public Sub ClearEmptiesTheListAndItsCounts()
+        Dim Form As BatchMediaInfoSupporter = ListedForm()
+        Answer("Yes")
+        Click(Form.ClearListToolStripMenuItem)
+        Assert.Equal(0, Form.ListView1.Items.Count)
+        Assert.Equal({0, 0, 0, 0}, {FieldOf(Form, "mAudio"), FieldOf(Form, "mVideo"), FieldOf(Form, "mValid"), FieldOf(Form, "mInValid")})
+        Assert.Equal("...", Form.TextBox_Info.Text)
+    End Sub
+
+End Class
