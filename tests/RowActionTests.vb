@@ -48,6 +48,25 @@ Public Class RowActionTests
     End Sub
 
     <Fact>
+    Public Sub DoubleClickTellsWhyARowIsRedOrOrange()
+        Dim Form As BatchMediaInfoSupporter = ListedForm()
+        Dim WrongExtension As String = Path.Combine(NewFolder(), "clip.avi")
+        File.Copy(DataFile("clip.mkv"), WrongExtension)
+        Form.GetMediaInfo(WrongExtension)
+        For Each Index As Integer In {2, 3}
+            Dim Message As String = Nothing
+            Form.ListView1.SelectedItems.Clear()
+            Form.ListView1.Items(Index).Selected = True
+            WhenDialogOpens(Sub(Dialog)
+                                Message = MessageOf(Dialog)
+                                ClickButton(Dialog, "OK")
+                            End Sub)
+            Raise(Form.ListView1, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))
+            Assert.Equal(If(Index = 2, "XYZ! - Unknown Media Length!", Form.FixExtensions(WrongExtension, "Matroska")), Message)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub ClearEmptiesTheListAndItsCounts()
         Dim Form As BatchMediaInfoSupporter = ListedForm()
         Answer("Yes")

@@ -9,6 +9,19 @@ Public Class StartTests
         Assert.IsType(Of BatchMediaInfoSupporter)(Raise(App, "get_MainForm"))
     End Sub
 
+    <Fact>
+    Public Sub FadeInTimerRaisesTheOpacityUntilTheWindowIsOpaque()
+        Dim Form As New BatchMediaInfoSupporter()
+        Form.Timer_FadeIn.Enabled = True
+        Raise(Form.Timer_FadeIn, "OnTick", EventArgs.Empty)
+        Assert.Equal(0.05, Form.Opacity, 2)
+        For Tick As Integer = 2 To 20
+            Raise(Form.Timer_FadeIn, "OnTick", EventArgs.Empty)
+        Next
+        Assert.Equal(1.0, Form.Opacity)
+        Assert.False(Form.Timer_FadeIn.Enabled)
+    End Sub
+
     ''' <summary>
     ''' The licence dialog reads the main window through the program's default form, as Shown does.
     ''' The .lic file goes under a new ApplicationData folder.

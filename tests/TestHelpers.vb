@@ -84,6 +84,13 @@ Module TestHelpers
         Return Nothing
     End Function
 
+    ''' <summary>
+    ''' The text of a message box, which Mono's MessageBoxForm draws instead of holding a label.
+    ''' </summary>
+    Public Function MessageOf(ByVal Dialog As Form) As String
+        Return CStr(Dialog.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(Dialog))
+    End Function
+
     Public Sub ClickButton(ByVal Dialog As Form, ByVal Text As String)
         ControlOf(Of Button)(Dialog, Function(B) B.Text = Text).PerformClick()
     End Sub
