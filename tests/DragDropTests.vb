@@ -23,6 +23,31 @@ Public Class DragDropTests
     End Sub
 
     <Fact>
+    Public Sub DroppedFolderIsReadAndSummedUp()
+        Dim Folder As String = NewFolder()
+        Directory.CreateDirectory(Path.Combine(Folder, "sub"))
+        File.Copy(DataFile("tone.mp3"), Path.Combine(Folder, "tone.mp3"))
+        File.Copy(DataFile("clip.mkv"), Path.Combine(Folder, "sub", "clip.avi"))
+        File.WriteAllText(Path.Combine(Folder, "notes.txt"), "plain words")
+        Dim Form As BatchMediaInfoSupporter = FormWithList()
+        Dim Summary As String = Nothing
+        WhenDialogOpens(Sub(Dialog)
+                            Dim Done As DoneDialog = CType(Dialog, DoneDialog)
+                            Summary = Done.Label_Overall_Result.Text & " | " & Done.Label_KnownMedia_Result.Text & " | " & Done.Label_UnKnownMedia_Result.Text
+                            ClickButton(Dialog, "OK")
+                        End Sub, "Done")
+        Raise(Form.ListView1, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {Folder}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+        Dim Deadline As Date = Now.AddSeconds(30)
+        While Summary Is Nothing AndAlso Now < Deadline
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        End While
+        Assert.Equal("002 | 002  -  ( 001 Audio - 001 Video ) | 000  -  ( 001 Incorrect Extension )", Summary)
+        Assert.Equal("[ Done ]  -  Overall: (2)  -  Audios: (1) Videos: (1)  -  Known Format: (2) UnKnown Format: (0)", Form.TextBox_Info.Text)
+        Assert.True(Form.Button_SaveAs.Enabled)
+    End Sub
+
+    <Fact>
     Public Sub DragDropModeSetsItsFlagAndTheExtensionBox()
         Dim Form As New BatchMediaInfoSupporter()
         For Mode As Integer = 0 To 4

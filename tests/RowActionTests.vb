@@ -67,6 +67,23 @@ Public Class RowActionTests
     End Sub
 
     <Fact>
+    Public Sub OpenFileLocationAsksExplorerToSelectTheFile()
+        Dim Bin As String = NewFolder()
+        Dim Asked As String = Path.Combine(Bin, "asked")
+        File.WriteAllText(Path.Combine(Bin, "explorer"), "#!/bin/sh" & vbLf & "echo ""$*"" > '" & Asked & "'" & vbLf)
+        Process.Start("chmod", "+x " & Path.Combine(Bin, "explorer")).WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", Bin & Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
+        Dim Form As BatchMediaInfoSupporter = ListedForm()
+        Form.ListView1.Items(0).Selected = True
+        Click(Form.OpenFileLocationToolStripMenuItem)
+        Dim Deadline As Date = Now.AddSeconds(10)
+        While Not (File.Exists(Asked) AndAlso File.ReadAllText(Asked).EndsWith(vbLf)) AndAlso Now < Deadline
+            Threading.Thread.Sleep(10)
+        End While
+        Assert.Equal("/select," & DataFile("tone.mp3"), File.ReadAllText(Asked).Trim())
+    End Sub
+
+    <Fact>
     Public Sub ClearEmptiesTheListAndItsCounts()
         Dim Form As BatchMediaInfoSupporter = ListedForm()
         Answer("Yes")

@@ -78,15 +78,19 @@ Public Class SaveTests
         Form.ComboBox_SaveMediaType.SelectedIndex = 0
         Dim Folder As String = NewFolder()
         Dim Listed As String = Nothing
+        Dim Copied As String = Nothing
         ChooseFolder(Folder)
         ' The program's ErrorDialog keeps its rows after it is closed; the test empties it again.
         WhenDialogOpens(Sub(Errors)
                             Listed = CType(Errors, ErrorDialog).ListView1.Items(0).Text
+                            ClickButton(Errors, "Copy")
+                            Copied = Clipboard.GetText()
                             ClickButton(Errors, "Close")
                             CType(Errors, ErrorDialog).ListView1.Items.Clear()
                         End Sub, "Errors")
         Click(Form.Button_SaveAs)
         Assert.Equal(Folder & "\" & LongName & ".txt", Listed)
+        Assert.Equal(Listed & vbCrLf, Copied)
     End Sub
 
 End Class
