@@ -1,15 +1,5 @@
 Public Class RowActionTests
 
-    Private Function ListedForm() As BatchMediaInfoSupporter
-        Dim Form As BatchMediaInfoSupporter = FormWithList()
-        Dim Unknown As String = Path.Combine(NewFolder(), "notes.xyz")
-        File.WriteAllText(Unknown, "plain words")
-        For Each FilePath As String In {DataFile("tone.mp3"), DataFile("clip.mkv"), Unknown}
-            Form.GetMediaInfo(FilePath)
-        Next
-        Return Form
-    End Function
-
     Private Sub Answer(ByVal Button As String)
         WhenDialogOpens(Sub(Dialog) ClickButton(Dialog, Button))
     End Sub

@@ -2,16 +2,6 @@ Imports System.Reflection
 
 Public Class SaveTests
 
-    Private Function ListedForm() As BatchMediaInfoSupporter
-        Dim Form As BatchMediaInfoSupporter = FormWithList()
-        Dim Unknown As String = Path.Combine(NewFolder(), "notes.xyz")
-        File.WriteAllText(Unknown, "plain words")
-        For Each FilePath As String In {DataFile("tone.mp3"), DataFile("clip.mkv"), Unknown}
-            Form.GetMediaInfo(FilePath)
-        Next
-        Return Form
-    End Function
-
     Private Sub SaveFileAs(ByVal FilePath As String)
         WhenDialogOpens(Sub(Dialog)
                             ControlOf(Of ComboBox)(Dialog, Function(Box) Box.DropDownStyle = ComboBoxStyle.DropDown).Text = FilePath

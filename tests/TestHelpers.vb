@@ -26,6 +26,19 @@ Module TestHelpers
         Return Form
     End Function
 
+    ''' <summary>
+    ''' Rows of an audio file, a video file and a file that isn't media, in that order.
+    ''' </summary>
+    Public Function ListedForm() As BatchMediaInfoSupporter
+        Dim Form As BatchMediaInfoSupporter = FormWithList()
+        Dim Unknown As String = Path.Combine(NewFolder(), "notes.xyz")
+        File.WriteAllText(Unknown, "plain words")
+        For Each FilePath As String In {DataFile("tone.mp3"), DataFile("clip.mkv"), Unknown}
+            Form.GetMediaInfo(FilePath)
+        Next
+        Return Form
+    End Function
+
     Public Function Raise(ByVal Target As Object, ByVal MethodName As String, ByVal ParamArray Args() As Object) As Object
         Dim Method As MethodInfo = Nothing
         Dim T As Type = Target.GetType()
