@@ -205,12 +205,20 @@ static int GetProfileString(const char *section, const char *key, const char *fa
 {
     Profile profile = Load(path);
     Line header, line;
-    size_t bodyEnd = 0, start, end, length = 0, at;
-    char *list = malloc(profile.length + 1);
+    size_t bodyEnd = 0, start, end, length = 0, at, from = 0, to = 0;
+    char *list;
     int count, found = section != NULL && FindSection(&profile, section, &header, &bodyEnd);
-    if (section == NULL || (found && key == NULL)) {
-        /* The names of the sections, or of the section's keys, each followed by a null character. */
-        for (at = section ? header.next : 0; at < (section ? bodyEnd : profile.length); at = line.next) {
+    if (section == NULL || key == NULL) {
+        /* The names of the sections, or of the section's keys (none where it is missing), each
+         * followed by a null character. */
+        if (section == NULL) {
+            to = profile.length;
+        } else if (found) {
+            from = header.next;
+            to = bodyEnd;
+        }
+        list = malloc(profile.length + 1);
+        for (at = from; at < to; at = line.next) {
             line = LineAt(&profile, at);
             if (NameOf(&profile, line, section == NULL, &start, &end)) {
                 memcpy(list + length, profile.text + start, end - start);
@@ -219,20 +227,18 @@ static int GetProfileString(const char *section, const char *key, const char *fa
             }
         }
         count = CopyOut(buffer, size, list, length, 1);
-    } else if (key != NULL && found && FindKey(&profile, header.next, bodyEnd, key, &line)) {
+        free(list);
+    } else if (found && FindKey(&profile, header.next, bodyEnd, key, &line)) {
         start = line.start;
         while (profile.text[start] != '=') start++;
         start++;
         end = line.end;
         Trim(profile.text, &start, &end);
         count = CopyOut(buffer, size, profile.text + start, end - start, 0);
-    } else if (key == NULL) {
-        count = CopyOut(buffer, size, "", 0, 1);
     } else {
         fallback = fallback ? fallback : "";
         count = CopyOut(buffer, size, fallback, strlen(fallback), 0);
     }
-    free(list);
     free(profile.text);
     return count;
 }
@@ -243,6 +249,7 @@ static int WriteProfileString(const char *section, const char *key, const char *
     Line header, line;
     size_t bodyEnd, at, length;
     char *entry;
+    const char *lineBreak;
     int saved, found;
     if (section == NULL) {
         free(profile.text);
@@ -263,7 +270,7 @@ static int WriteProfileString(const char *section, const char *key, const char *
             Splice(&profile, line.start, line.end, entry, strlen(entry));
         }
     } else if (value != NULL) {
-        at = found ? header.next : profile.length;
+        at = profile.length;
         if (found) {
             /* After the section's last line that isn't blank. */
             for (at = header.next; at < bodyEnd; at = line.next) {
@@ -272,8 +279,11 @@ static int WriteProfileString(const char *section, const char *key, const char *
             }
             at = header.next;
         }
-        snprintf(entry, length, "%s%s%s%s%s=%s\r\n", at > 0 && profile.text[at - 1] != '\n' ? "\r\n" : "",
-                 found ? "" : "[", found ? "" : section, found ? "" : "]\r\n", key, value);
+        lineBreak = at > 0 && profile.text[at - 1] != '\n' ? "\r\n" : "";
+        if (found)
+            snprintf(entry, length, "%s%s=%s\r\n", lineBreak, key, value);
+        else
+            snprintf(entry, length, "%s[%s]\r\n%s=%s\r\n", lineBreak, section, key, value);
         Splice(&profile, at, at, entry, strlen(entry));
     }
     saved = Save(path, &profile);
