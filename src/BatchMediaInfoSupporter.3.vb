@@ -141,7 +141,7 @@ Partial Public Class BatchMediaInfoSupporter
                         Else
                             For Each sp As String In file.Split(";"c)
                                 If sp <> "" Then
-                                    If System.IO.File.Exists(file) Then
+                                    If System.IO.File.Exists(sp) Then
                                         If AudiosVideos Then
                                             For Each ext As String In SupportedMediaFiles.Split(","c)
                                                 If Path.GetExtension(sp).ToLower().Replace(".", "") = ext.ToLower AndAlso Not DroppedList.Items.Contains(sp) Then
@@ -338,9 +338,9 @@ fast:
                         ' part, e.g. "00:03:25.123" becomes "00:03:25". A shorter value throws,
                         ' and On Error Resume Next moves on to the next statement.
                         Dim mAudioDurarion As String = MI.Get_(mediainfo.StreamKind.General, 0, "Duration/String3", mediainfo.InfoKind.Text, mediainfo.InfoKind.Name).Substring(0, 8)
-                        ' Only the first four characters of the raw BitRate value are kept before
-                        ' " Kbps" is appended.
-                        Dim mAudioBitRate As String = MI.Get_(mediainfo.StreamKind.General, 0, "BitRate", mediainfo.InfoKind.Text, mediainfo.InfoKind.Name).Substring(0, 4) & " Kbps"
+                        ' The raw BitRate, in bits per second, is shown in whole Kbps. An empty
+                        ' value throws and leaves the column empty.
+                        Dim mAudioBitRate As String = CLng(MI.Get_(mediainfo.StreamKind.General, 0, "BitRate", mediainfo.InfoKind.Text, mediainfo.InfoKind.Name)) \ 1000 & " Kbps"
                         Dim mAudioChannel As String = MI.Get_(mediainfo.StreamKind.Audio, 0, "Channel(s)/String", mediainfo.InfoKind.Text, mediainfo.InfoKind.Name)
                         Dim mAudioSampling As String = MI.Get_(mediainfo.StreamKind.Audio, 0, "SamplingRate/String", mediainfo.InfoKind.Text, mediainfo.InfoKind.Name)
                         Dim mAudioFileSize As String = MI.Get_(mediainfo.StreamKind.General, 0, "FileSize/String", mediainfo.InfoKind.Text, mediainfo.InfoKind.Name)
@@ -363,7 +363,7 @@ fast:
                 Dim mVideoformat2andinfo As String = MI.Get_(mediainfo.StreamKind.General, 0, "Format/Info", mediainfo.InfoKind.Text, mediainfo.InfoKind.Name)
                 Dim mVideoCodec As String = MI.Get_(mediainfo.StreamKind.Visual, 0, "Codec", mediainfo.InfoKind.Text, mediainfo.InfoKind.Name)
                 Dim mVideoDurarion As String = MI.Get_(mediainfo.StreamKind.General, 0, "Duration/String3", mediainfo.InfoKind.Text, mediainfo.InfoKind.Name).Substring(0, 8)
-                Dim mVideoBitRate As String = MI.Get_(mediainfo.StreamKind.General, 0, "BitRate", mediainfo.InfoKind.Text, mediainfo.InfoKind.Name).Substring(0, 4) & " Kbps"
+                Dim mVideoBitRate As String = CLng(MI.Get_(mediainfo.StreamKind.General, 0, "BitRate", mediainfo.InfoKind.Text, mediainfo.InfoKind.Name)) \ 1000 & " Kbps"
                 Dim mVideoSizeX_Y As String = MI.Get_(mediainfo.StreamKind.Visual, 0, "Width", mediainfo.InfoKind.Text, mediainfo.InfoKind.Name) & " x " & MI.Get_(mediainfo.StreamKind.Visual, 0, "Height", mediainfo.InfoKind.Text, mediainfo.InfoKind.Name)
                 Dim mVideoFPS As String = MI.Get_(mediainfo.StreamKind.Visual, 0, "FrameRate/String", mediainfo.InfoKind.Text, mediainfo.InfoKind.Name)
                 Dim mVideoFrameRate_Mode_String As String = MI.Get_(mediainfo.StreamKind.Visual, 0, "FrameRate_Mode/String", mediainfo.InfoKind.Text, mediainfo.InfoKind.Name)
@@ -386,7 +386,7 @@ fast:
                 Dim swfformat As String = MI.Get_(mediainfo.StreamKind.General, 0, "Format", mediainfo.InfoKind.Text, mediainfo.InfoKind.Name)
                 Dim swfformat2 As String = MI.Get_(mediainfo.StreamKind.Text, 0, "Format", mediainfo.InfoKind.Text, mediainfo.InfoKind.Name)
                 Dim swfDurarion As String = MI.Get_(mediainfo.StreamKind.General, 0, "Duration/String3", mediainfo.InfoKind.Text, mediainfo.InfoKind.Name).Substring(0, 8)
-                Dim swfBitRate As String = MI.Get_(mediainfo.StreamKind.General, 0, "BitRate", mediainfo.InfoKind.Text, mediainfo.InfoKind.Name).Substring(0, 4) & " Kbps"
+                Dim swfBitRate As String = CLng(MI.Get_(mediainfo.StreamKind.General, 0, "BitRate", mediainfo.InfoKind.Text, mediainfo.InfoKind.Name)) \ 1000 & " Kbps"
                 Dim swfFileSize As String = MI.Get_(mediainfo.StreamKind.General, 0, "FileSize/String", mediainfo.InfoKind.Text, mediainfo.InfoKind.Name)
                 If swfformat2.Trim(" "c) <> "" Then
                     UpdateListview(filepath, swfformat & " - " & swfformat2, "", "", "", "", "", "", "", "", "", "VIDEO")

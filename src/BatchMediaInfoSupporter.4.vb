@@ -244,9 +244,8 @@ Partial Public Class BatchMediaInfoSupporter
                 Me.Close()
                 End
             End If
-            ' This relative path resolves against the current working directory, not the
-            ' application directory.
-            If System.IO.File.Exists("BatchMediaInfoSupporter.dll") = False Then
+            ' Looked for in the application directory, whatever the working directory is.
+            If System.IO.File.Exists(My.Application.Info.DirectoryPath & "\BatchMediaInfoSupporter.dll") = False Then
                 FatalError = True
                 MsgBox("Failed to start Batch Media Info Supporter!" & vbNewLine & "Please Re-download Batch Media Info Supporter and try it again!", MsgBoxStyle.Critical, "Fatal Error!")
                 Me.Close()
@@ -310,6 +309,7 @@ Partial Public Class BatchMediaInfoSupporter
     Public Function getSHA512Hash(ByVal input As String) As String
         Dim file As New FileStream(input, FileMode.Open, FileAccess.Read, FileShare.Read)
         Dim retVal As Byte() = SHA512.Create().ComputeHash(file)
+        file.Close()
         Dim sb As New StringBuilder()
         For i As Integer = 0 To retVal.Length - 1
             sb.Append(retVal(i).ToString("x2"))
@@ -445,15 +445,14 @@ Partial Public Class BatchMediaInfoSupporter
     Public Function LoadRadioCheckState(ByVal RadButton As RadioButton, ByVal INISection As String) As Boolean
         Try
 
-            ' StoreSettingsPath is assigned in LoadLic. Before that it is Nothing, so this reads
-            ' no .lic-based path.
-            Dim text As String = CType(IniClass.INIRead(StoreSettingsPath, INISection, RadButton.Name), String)
+            Dim iniFilePath As String = My.Application.Info.DirectoryPath & "\BatchMediaInfoSupporter.ini"
+            Dim text As String = CType(IniClass.INIRead(iniFilePath, INISection, RadButton.Name), String)
             If text Then
                 RadButton.Checked = True
             Else
                 RadButton.Checked = False
             End If
-            Return False
+            Return RadButton.Checked
         Catch ef As Exception
             Return False
         End Try

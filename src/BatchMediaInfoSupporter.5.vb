@@ -615,10 +615,9 @@ Partial Public Class BatchMediaInfoSupporter
                 If (.ShowDialog() = DialogResult.OK) Then
                     Dim Saperator As String = FormatStringSeperatore("=")
                     Try
-                        ' The report is written as UTF-16 and is appended to an existing file;
-                        ' OverwritePrompt only asks for confirmation. The final separator closes
-                        ' the last entry.
-                        My.Computer.FileSystem.WriteAllText(.FileName, temp & Saperator, True, Encoding.Unicode)
+                        ' The report is written as UTF-16 and replaces an existing file, as
+                        ' OverwritePrompt confirmed. The final separator closes the last entry.
+                        My.Computer.FileSystem.WriteAllText(.FileName, temp & Saperator, False, Encoding.Unicode)
                         TextBox_Info.Text = "Saving complete."
                     Catch ex As Exception
                         TextBox_Info.Text = "Error while saving the text file!"
@@ -648,15 +647,15 @@ Partial Public Class BatchMediaInfoSupporter
         If BackgroundWorker_AddingFiles.IsBusy = True Or BackgroundWorker_GettingMediaInfos.IsBusy = True Then
             Dim Msg As MsgBoxResult = MsgBox("Operation is in progress, so do you want to cancel it and close?", MsgBoxStyle.YesNo, "Confirmation")
 
-            ' On Yes the form stays open (e.Cancel) while both workers are asked to stop; the
-            ' media info worker stops via IsCancel before its next file. On No, e.Cancel stays
-            ' False and closing goes ahead.
+            ' On Yes both workers are asked to stop and closing goes ahead; the media info
+            ' worker stops via IsCancel before its next file. On No the form stays open
+            ' (e.Cancel) and the operation goes on.
             If Msg = MsgBoxResult.Yes Then
                 IsCancel = True
                 BackgroundWorker_AddingFiles.CancelAsync()
                 BackgroundWorker_GettingMediaInfos.CancelAsync()
-                e.Cancel = True
             Else
+                e.Cancel = True
                 Exit Sub
             End If
         End If

@@ -719,13 +719,9 @@ Partial Public Class BatchMediaInfoSupporter
                                         mOutput = mOutput & ""
                                     End If
 
-                                    ' Only IOException is caught. Another exception from the
-                                    ' write, such as UnauthorizedAccessException, leaves this
-                                    ' handler and stops the loop, so the remaining items are not
-                                    ' written.
                                     Try
                                         My.Computer.FileSystem.WriteAllText(mSavedName, mFile & mOutput & mIncorrectExt & mUnkownMediaInfo, False, System.Text.Encoding.Unicode)
-                                    Catch ex As System.IO.IOException
+                                    Catch ex As Exception
 
                                         ' Each failure is recorded as target path plus exception
                                         ' message. The list is shown together after the loop, so
@@ -741,7 +737,7 @@ Partial Public Class BatchMediaInfoSupporter
                                         ' the Status line, with no separator and no trailing blank
                                         ' line.
                                         My.Computer.FileSystem.WriteAllText(mSavedName, mFile & mFormat & mCodec & mDuration & mBitrate & mVideoFrameSize & mFrameRate & mAspectRatio & mChannel & mSamplingRate & mFileSize & mIncorrectExt & mUnkownMediaInfo, False, System.Text.Encoding.Unicode)
-                                    Catch ex As System.IO.IOException
+                                    Catch ex As Exception
 
                                         ErrorDialog.ListView1.Items.Add(mSavedName).SubItems.Add(ex.Message)
                                         TextBox_Info.Text = "Error while saving ( " & Path.GetFileName(mFile) & " )"
@@ -877,7 +873,7 @@ Partial Public Class BatchMediaInfoSupporter
                                             ' the File line and the ticked fields.
                                             Try
                                                 My.Computer.FileSystem.WriteAllText(mSavedName, mFile & mOutput, False, System.Text.Encoding.Unicode)
-                                            Catch ex As System.IO.IOException
+                                            Catch ex As Exception
 
                                                 ErrorDialog.ListView1.Items.Add(mSavedName).SubItems.Add(ex.Message)
                                                 TextBox_Info.Text = "Error while saving ( " & Path.GetFileName(mFile) & " )"
@@ -886,10 +882,9 @@ Partial Public Class BatchMediaInfoSupporter
                                         Else
 
                                             ' Failures go to ErrorDialog as in the "All" branch.
-                                            ' Only IOException is caught.
                                             Try
                                                 My.Computer.FileSystem.WriteAllText(mSavedName, mFile & mFormat & mCodec & mDuration & mBitrate & mVideoFrameSize & mFrameRate & mAspectRatio & mChannel & mSamplingRate & mFileSize, False, System.Text.Encoding.Unicode)
-                                            Catch ex As System.IO.IOException
+                                            Catch ex As Exception
 
                                                 ErrorDialog.ListView1.Items.Add(mSavedName).SubItems.Add(ex.Message)
                                                 TextBox_Info.Text = "Error while saving ( " & Path.GetFileName(mFile) & " )"
@@ -1040,7 +1035,7 @@ Partial Public Class BatchMediaInfoSupporter
                                                 ' even when no field is ticked.
                                                 Try
                                                     My.Computer.FileSystem.WriteAllText(mSavedName, mFile & mOutput & mIncorrectExt & mUnkownMediaInfo, False, System.Text.Encoding.Unicode)
-                                                Catch ex As System.IO.IOException
+                                                Catch ex As Exception
 
                                                     ErrorDialog.ListView1.Items.Add(mSavedName).SubItems.Add(ex.Message)
                                                     TextBox_Info.Text = "Error while saving ( " & Path.GetFileName(mFile) & " )"
@@ -1052,7 +1047,7 @@ Partial Public Class BatchMediaInfoSupporter
                                                 ' non-blank field plus the Status line.
                                                 Try
                                                     My.Computer.FileSystem.WriteAllText(mSavedName, mFile & mFormat & mCodec & mDuration & mBitrate & mVideoFrameSize & mFrameRate & mAspectRatio & mChannel & mSamplingRate & mFileSize & mIncorrectExt & mUnkownMediaInfo, False, System.Text.Encoding.Unicode)
-                                                Catch ex As System.IO.IOException
+                                                Catch ex As Exception
 
                                                     ErrorDialog.ListView1.Items.Add(mSavedName).SubItems.Add(ex.Message)
                                                     TextBox_Info.Text = "Error while saving ( " & Path.GetFileName(mFile) & " )"
@@ -1078,8 +1073,7 @@ Partial Public Class BatchMediaInfoSupporter
                         ' in the loop, so failures stay visible only through ErrorDialog.
                         TextBox_Info.Text = String.Format("Saving complete  -  Overall: ({0})  -  Audios: ({1}) Videos: ({2})  -  Known Format: ({3}) UnKnown Format: ({4})", ListView1.Items.Count, mAudio, mVideo, mValid, mInValid)
 
-                        ' The error list appears only when at least one write raised an
-                        ' IOException.
+                        ' The error list appears only when at least one write failed.
                         If ErrorDialog.ListView1.Items.Count > 0 Then
                             ErrorDialog.ShowDialog()
                         End If

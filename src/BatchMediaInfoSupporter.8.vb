@@ -44,10 +44,10 @@ Partial Public Class BatchMediaInfoSupporter
             ' Compare the sub-item values
             If m_SortOrder = SortOrder.Ascending Then
                 ' Both values must pass a test for that mode to apply. Numbers are tried before
-                ' dates, so a cell that passes both compares as a number. Val makes "9" sort
+                ' dates, so a cell that passes both compares as a number. CDbl makes "9" sort
                 ' before "10", where text order would put "10" first.
                 If IsNumeric(string_x) And IsNumeric(string_y) Then
-                    Return Val(string_x).CompareTo(Val(string_y))
+                    Return CDbl(string_x).CompareTo(CDbl(string_y))
                 ElseIf IsDate(string_x) And IsDate(string_y) Then
                     Return DateTime.Parse(string_x).CompareTo(DateTime.Parse(string_y))
                 Else
@@ -56,7 +56,7 @@ Partial Public Class BatchMediaInfoSupporter
             Else
                 ' Descending order swaps the two operands instead of negating the result.
                 If IsNumeric(string_x) And IsNumeric(string_y) Then
-                    Return Val(string_y).CompareTo(Val(string_x))
+                    Return CDbl(string_y).CompareTo(CDbl(string_x))
                 ElseIf IsDate(string_x) And IsDate(string_y) Then
                     Return DateTime.Parse(string_y).CompareTo(DateTime.Parse(string_x))
                 Else

@@ -3,7 +3,7 @@ Public Class CustomizableMenu
     Private Sub CustomizableMenu_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         '//check OS Version
-        If Val(My.Computer.Info.OSVersion.Substring(0, 1)) >= 6 Then
+        If Val(My.Computer.Info.OSVersion) >= 6 Then
             ' Both calls act on the list view handle, so they must run no earlier than Load, once
             ' the handle exists.
             VistaThemes.SetWindowTheme(Me.ListView_Files.Handle, "explorer", Nothing) '//use explorer theme

@@ -125,7 +125,7 @@ Public Class INIClass
                 Exit Sub
             End If
             If Not IO.File.Exists(INIPath) Then
-                My.Computer.FileSystem.WriteAllText(INIPath, "[" & SectionName & "]", False, System.Text.Encoding.Unicode)  'Create a new Unicode file!
+                My.Computer.FileSystem.WriteAllText(INIPath, "[" & SectionName & "]", False, System.Text.Encoding.Default)  'Create a new ANSI file!
             End If
         Catch ex As Exception
             OpenError(INIErrors.INI_ECreate)

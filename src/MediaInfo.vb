@@ -21,6 +21,7 @@ Public Class MediaInfo
     Private Declare Ansi Function MediaInfoA_Get Lib "MediaInfo.dll" (ByVal Handle As IntPtr, ByVal StreamKind As StreamKind, ByVal StreamNumber As UIntPtr, ByVal Parameter As String, ByVal KindOfInfo As InfoKind, ByVal KindOfSearch As InfoKind) As IntPtr
     Private Declare Ansi Function MediaInfoA_Option Lib "MediaInfo.dll" (ByVal Handle As IntPtr, ByVal OptionName As String, ByVal Value As String) As IntPtr
     Private Declare Ansi Function MediaInfoA_Count_Get Lib "MediaInfo.dll" (ByVal Handle As IntPtr, ByVal StreamKind As StreamKind, ByVal StreamNumber As UIntPtr) As UIntPtr
+    Private Declare Ansi Sub MediaInfoA_Delete Lib "MediaInfo.dll" (ByVal Handle As IntPtr)
 
     Private Handle As IntPtr
 
@@ -28,6 +29,14 @@ Public Class MediaInfo
         Handle = MediaInfoA_New()
         ' Fields such as "Codec" are given only in the library's legacy mode.
         MediaInfoA_Option(Handle, "Legacy", "1")
+    End Sub
+
+    ''' <summary>
+    ''' Frees the library's handle, and with it the file that it read, once the instance is collected.
+    ''' </summary>
+    Protected Overrides Sub Finalize()
+        MediaInfoA_Delete(Handle)
+        MyBase.Finalize()
     End Sub
 
     ''' <summary>

@@ -6,12 +6,12 @@ Public Class VistaThemes
     ''' </summary>
     Public Const LVM_SETEXTENDEDLISTVIEWSTYLE As Integer = 4150
     ''' <summary>
-    ''' Tree-view extended styles; &amp;H10000 also means LVS_EX_DOUBLEBUFFER, so keep the two sets
+    ''' Tree-view extended styles; they are not the list view's LVS_EX values, so keep the two sets
     ''' apart.
     ''' </summary>
-    Public Const TVS_EX_FADEINOUTEXPANDOS As Integer = &H40000
-    Public Const TVS_EX_AUTOHSCROLL As Integer = &H20000
-    Public Const TVS_EX_DOUBLEBUFFER As Integer = &H10000
+    Public Const TVS_EX_FADEINOUTEXPANDOS As Integer = &H40
+    Public Const TVS_EX_AUTOHSCROLL As Integer = &H20
+    Public Const TVS_EX_DOUBLEBUFFER As Integer = &H4
  
     Public Enum LVM
         LVM_FIRST = &H1000

@@ -3,8 +3,8 @@
  * declares. Built with gcc beside the program where the OS isn't Windows; src/App.config maps
  * kernel32 to it. Mono hands every string in as UTF-8 char* (the W forms too) and copies the
  * return buffer back, so counts are of UTF-16 characters, as INIRead's Substring takes them.
- * The file is UTF-16LE with a byte-order mark, or plain 8-bit text; it is written back in the
- * encoding it has. */
+ * The file is UTF-16LE with a byte-order mark, or 8-bit text, with or without UTF-8's mark (Mono's
+ * Encoding.Default, INIWrite_Ansi's, writes one); it is written back in the encoding it has. */
 #include <iconv.h>
 #include <stdio.h>
 #include <stdlib.h>
@@ -15,6 +15,7 @@ typedef struct {
     char *text;
     size_t length;
     int unicode;
+    const char *mark;
 } Profile;
 
 /* A line of the file: its bytes from start to end (without the line break), next after it. */
@@ -45,7 +46,7 @@ static char *FilePath(const char *path)
 /* A missing file reads as empty 8-bit text. */
 static Profile Load(const char *path)
 {
-    Profile profile = { NULL, 0, 0 };
+    Profile profile = { NULL, 0, 0, "" };
     char *name = FilePath(path), *bytes = NULL;
     FILE *file = fopen(name, "rb");
     long size = 0;
@@ -61,7 +62,13 @@ static Profile Load(const char *path)
     if (size >= 2 && (unsigned char)bytes[0] == 0xFF && (unsigned char)bytes[1] == 0xFE) {
         profile.text = Convert("UTF-16LE", "UTF-8", bytes + 2, size - 2, &profile.length);
         profile.unicode = 1;
+        profile.mark = "\xFF\xFE";
         free(bytes);
+    } else if (size >= 3 && memcmp(bytes, "\xEF\xBB\xBF", 3) == 0) {
+        memmove(bytes, bytes + 3, size - 3);
+        profile.text = bytes;
+        profile.length = size - 3;
+        profile.mark = "\xEF\xBB\xBF";
     } else {
         profile.text = bytes ? bytes : malloc(1);
         profile.length = size;
@@ -78,7 +85,7 @@ static int Save(const char *path, const Profile *profile)
     free(name);
     if (profile->unicode) bytes = Convert("UTF-8", "UTF-16LE", profile->text, profile->length, &length);
     if (file) {
-        saved = (!profile->unicode || fwrite("\xFF\xFE", 1, 2, file) == 2) && fwrite(bytes, 1, length, file) == length;
+        saved = fwrite(profile->mark, 1, strlen(profile->mark), file) == strlen(profile->mark) && fwrite(bytes, 1, length, file) == length;
         saved = (fclose(file) == 0) && saved;
     }
     if (bytes != profile->text) free(bytes);

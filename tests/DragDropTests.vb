@@ -86,4 +86,35 @@ Public Class DragDropTests
         Assert.Equal("File is already added in the list!", Form.TextBox_Info.Text)
     End Sub
 
+    ''' <summary>
+    ''' Closing while a dropped file is read asks first: Yes cancels the run and lets the window
+    ''' close, No keeps it open. The run is held until the question is answered.
+    ''' </summary>
+    <Fact>
+    Public Sub ClosingDuringARunClosesOnYesAndStaysOpenOnNo()
+        For Each Choice As String In {"Yes", "No"}
+            Dim Form As BatchMediaInfoSupporter = FormWithList()
+            Dim Held As New Threading.ManualResetEvent(False)
+            Dim Done As Boolean = False
+            AddHandler Form.BackgroundWorker_AddingFiles.DoWork, Sub() Held.WaitOne()
+            WhenDialogOpens(Sub(Dialog) ClickButton(Dialog, Choice), "Confirmation")
+            Raise(Form.ListView1, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {DataFile("tone.mp3")}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+            Dim Closing As New FormClosingEventArgs(CloseReason.UserClosing, False)
+            Raise(Form, "OnFormClosing", Closing)
+            Assert.Equal(Choice = "No", Closing.Cancel)
+            Assert.Equal(Choice = "Yes", FieldOf(Form, "IsCancel"))
+            WhenDialogOpens(Sub(Dialog)
+                                Done = True
+                                ClickButton(Dialog, "OK")
+                            End Sub, "Done")
+            Held.Set()
+            Dim Deadline As Date = Now.AddSeconds(30)
+            While Not Done AndAlso Now < Deadline
+                Application.DoEvents()
+                Threading.Thread.Sleep(10)
+            End While
+        Next
+        File.Delete(Path.Combine(Global.BatchMediaInfoSupporter.My.MyProject.Application.Info.DirectoryPath, "BatchMediaInfoSupporter.ini"))
+    End Sub
+
 End Class

@@ -38,11 +38,14 @@ Public Class SaveTests
         Dim Form As BatchMediaInfoSupporter = ListedForm()
         Form.ListView1.Items(2).Selected = True
         Dim Report As String = Path.Combine(NewFolder(), "selected.txt")
+        File.WriteAllText(Report, "an earlier report", System.Text.Encoding.Unicode)
+        WhenDialogOpens(Sub(Prompt) ClickButton(Prompt, "OK"), "Save")
         SaveFileAs(Report)
         Click(Form.SaveToTextFileToolStripMenuItem)
         Dim Saved As String = File.ReadAllText(Report, System.Text.Encoding.Unicode)
         Assert.Contains("Format               = XYZ!" & vbCrLf & "Status               = Unknown Media Length!" & vbCrLf, Saved)
         Assert.DoesNotContain("tone.mp3", Saved)
+        Assert.DoesNotContain("an earlier report", Saved)
         Assert.Equal("Saving complete.", Form.TextBox_Info.Text)
     End Sub
 
@@ -63,24 +66,31 @@ Public Class SaveTests
     Public Sub ErrorDialogListsTheFilesThatCouldNotBeWritten()
         Dim Form As BatchMediaInfoSupporter = FormWithList()
         Dim LongName As String = New String("a"c, 250) & ".mp3"
+        Form.GetMediaInfo(DataFile("tone.mp3"))
         Form.UpdateListview("/media/" & LongName, "MPEG Audio", "", "", "", "", "", "", "", "", "", "AUDIO")
+        Form.GetMediaInfo(DataFile("clip.mkv"))
         Form.CheckBox_SaveToEachFile.Checked = True
         Form.ComboBox_SaveMediaType.SelectedIndex = 0
         Dim Folder As String = NewFolder()
-        Dim Listed As String = Nothing
+        ' A folder in the place of tone.mp3's report denies access; the long name is too long.
+        Directory.CreateDirectory(Path.Combine(Folder, "tone.mp3.txt"))
+        Dim Listed As String = ""
         Dim Copied As String = Nothing
         ChooseFolder(Folder)
         ' The program's ErrorDialog keeps its rows after it is closed; the test empties it again.
         WhenDialogOpens(Sub(Errors)
-                            Listed = CType(Errors, ErrorDialog).ListView1.Items(0).Text
+                            For Each Row As ListViewItem In CType(Errors, ErrorDialog).ListView1.Items
+                                Listed &= Row.Text & vbCrLf
+                            Next
                             ClickButton(Errors, "Copy")
                             Copied = Clipboard.GetText()
                             ClickButton(Errors, "Close")
                             CType(Errors, ErrorDialog).ListView1.Items.Clear()
                         End Sub, "Errors")
         Click(Form.Button_SaveAs)
-        Assert.Equal(Folder & "\" & LongName & ".txt", Listed)
-        Assert.Equal(Listed & vbCrLf, Copied)
+        Assert.Equal(Folder & "\tone.mp3.txt" & vbCrLf & Folder & "\" & LongName & ".txt" & vbCrLf, Listed)
+        Assert.Equal(Listed, Copied)
+        Assert.True(File.Exists(Path.Combine(Folder, "clip.mkv.txt")))
     End Sub
 
 End Class
