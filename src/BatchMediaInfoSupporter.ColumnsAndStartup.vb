@@ -369,7 +369,7 @@ Partial Public Class BatchMediaInfoSupporter
         Timer_FadeIn.Enabled = True
         Me.DoubleBuffered = False
         VistaThemes.SetWindowTheme(ListView1.Handle, "explorer", Nothing)
-        VistaThemes.SendMessage(ListView1.Handle, 4150, &H10000, &H10000)
+        VistaThemes.SendMessage(ListView1.Handle, VistaThemes.LVM_SETEXTENDEDLISTVIEWSTYLE, VistaThemes.LVS_EX.LVS_EX_DOUBLEBUFFER, VistaThemes.LVS_EX.LVS_EX_DOUBLEBUFFER)
     End Sub
     ''' <summary>
     ''' Under On Error Resume Next, a stored combo index that is missing, not numeric or out of

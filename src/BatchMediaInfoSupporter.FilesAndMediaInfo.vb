@@ -197,7 +197,7 @@ fast:
         Catch ex As Exception
             ' Errors are shown only when DEBUG is set and are otherwise dropped, which leaves the
             ' controls disabled above as they are.
-            If DEBUG = True Then MsgBox(ex.Message, CType(262144, MsgBoxStyle))
+            If DEBUG = True Then MsgBox(ex.Message, MsgBoxStyle.MsgBoxSetForeground)
         End Try
     End Sub
     ''' <summary>

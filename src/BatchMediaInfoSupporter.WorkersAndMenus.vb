@@ -313,7 +313,7 @@ Partial Public Class BatchMediaInfoSupporter
         Try
             System.Diagnostics.Process.Start("https://www.paypal.com/cgi-bin/webscr?cmd=_s-xclick&hosted_button_id=YOUR_BUTTON_ID")
         Catch ex As Exception
-            MsgBox(ex.Message & vbNewLine & vbNewLine & "If you want to donate and this error appeared" & vbNewLine & "Please send the amount you like to donations@support.example", CType(262144, MsgBoxStyle), "Error Openning URL")
+            MsgBox(ex.Message & vbNewLine & vbNewLine & "If you want to donate and this error appeared" & vbNewLine & "Please send the amount you like to donations@support.example", MsgBoxStyle.MsgBoxSetForeground, "Error Openning URL")
         End Try
     End Sub
 

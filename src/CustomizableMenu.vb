@@ -7,7 +7,7 @@ Public Class CustomizableMenu
             ' Both calls act on the list view handle, so they must run no earlier than Load, once
             ' the handle exists.
             VistaThemes.SetWindowTheme(Me.ListView_Files.Handle, "explorer", Nothing) '//use explorer theme
-            VistaThemes.SendMessage(Me.ListView_Files.Handle, 4150, &H10000, &H10000)
+            VistaThemes.SendMessage(Me.ListView_Files.Handle, VistaThemes.LVM_SETEXTENDEDLISTVIEWSTYLE, VistaThemes.LVS_EX.LVS_EX_DOUBLEBUFFER, VistaThemes.LVS_EX.LVS_EX_DOUBLEBUFFER)
         End If
         '//OS Version Check
         '-----------------------------------------------------

@@ -9,7 +9,7 @@ Public Class ErrorDialog
 
         On Error Resume Next
         Call VistaThemes.SetWindowTheme(Me.ListView1.Handle, "explorer", Nothing)
-        Call VistaThemes.SendMessage(Me.ListView1.Handle, 4150, 65536, 65536)
+        Call VistaThemes.SendMessage(Me.ListView1.Handle, VistaThemes.LVM_SETEXTENDEDLISTVIEWSTYLE, VistaThemes.LVS_EX.LVS_EX_DOUBLEBUFFER, VistaThemes.LVS_EX.LVS_EX_DOUBLEBUFFER)
         ' A width of -2 stretches the last column over the remaining list width.
         ListView1.Columns(1).Width = -2
     End Sub

@@ -47,7 +47,7 @@ Module GetMedias
             Return StreamType.UNKNOWN.ToString
 
         Catch ex As Exception
-            Return "Error: " & ex.Message & Chr(13) & Chr(10) & ex.ToString
+            Return "Error: " & ex.Message & vbCrLf & ex.ToString
         End Try
     End Function
 
