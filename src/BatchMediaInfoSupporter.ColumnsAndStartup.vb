@@ -551,7 +551,7 @@ Partial Public Class BatchMediaInfoSupporter
     ''' The header text of the sorted column carries a two-character prefix, the arrow and a space.
     ''' Substring(2) removes it, so both indicators must stay exactly two characters long.
     ''' </summary>
-    Private Sub lvwBooks_ColumnClick(ByVal sender As Object, _
+    Private Sub ListView1_ColumnClick(ByVal sender As Object, _
             ByVal e As ColumnClickEventArgs) Handles ListView1.ColumnClick
 
         ' Get the new sorting column.

@@ -30,22 +30,22 @@ Partial Public Class BatchMediaInfoSupporter
                     Dim mOutput As String = String.Empty
                     ' Rows are read by index in list order, so the report keeps the order shown in
                     ' ListView1.
-                    For mFlvFiles As Integer = 0 To ListView1.Items.Count - 1
+                    For mIndex As Integer = 0 To ListView1.Items.Count - 1
                         'Assists the file name paths
-                        Dim mFile As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(11).Text
+                        Dim mFile As String = ListView1.Items.Item(mIndex).SubItems.Item(11).Text
                         ' Subitems 1 to 10 hold the fields in column order, and subitem 11, read
                         ' just above, holds the full path. A row with fewer than 12 subitems makes
                         ' these reads throw ArgumentOutOfRangeException.
-                        Dim mFormat As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(1).Text
-                        Dim mCodec As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(2).Text
-                        Dim mDuration As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(3).Text
-                        Dim mBitrate As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(4).Text
-                        Dim mVideoFrameSize As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(5).Text
-                        Dim mFrameRate As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(6).Text
-                        Dim mAspectRatio As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(7).Text
-                        Dim mChannel As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(8).Text
-                        Dim mSamplingRate As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(9).Text
-                        Dim mFileSize As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(10).Text
+                        Dim mFormat As String = ListView1.Items.Item(mIndex).SubItems.Item(1).Text
+                        Dim mCodec As String = ListView1.Items.Item(mIndex).SubItems.Item(2).Text
+                        Dim mDuration As String = ListView1.Items.Item(mIndex).SubItems.Item(3).Text
+                        Dim mBitrate As String = ListView1.Items.Item(mIndex).SubItems.Item(4).Text
+                        Dim mVideoFrameSize As String = ListView1.Items.Item(mIndex).SubItems.Item(5).Text
+                        Dim mFrameRate As String = ListView1.Items.Item(mIndex).SubItems.Item(6).Text
+                        Dim mAspectRatio As String = ListView1.Items.Item(mIndex).SubItems.Item(7).Text
+                        Dim mChannel As String = ListView1.Items.Item(mIndex).SubItems.Item(8).Text
+                        Dim mSamplingRate As String = ListView1.Items.Item(mIndex).SubItems.Item(9).Text
+                        Dim mFileSize As String = ListView1.Items.Item(mIndex).SubItems.Item(10).Text
 
                         ' Each raw value is overwritten by its labelled report line, for example
                         ' Codec "AAC" becomes FormatString("Codec") & " = AAC" & CRLF. After this
@@ -91,12 +91,12 @@ Partial Public Class BatchMediaInfoSupporter
                         ' mBadMedia. In "All" mode bad rows are still written, with a Status line
                         ' appended.
                         Dim mIncorrectExt As String = String.Empty
-                        If ListView1.Items.Item(mFlvFiles).ForeColor = Color.Orange Then
+                        If ListView1.Items.Item(mIndex).ForeColor = Color.Orange Then
                             mBadMedia = mBadMedia + 1
                             mIncorrectExt = FormatString("Status") & " = Incorrect Extension!" & vbCrLf
                         End If
                         Dim mUnkownMediaInfo As String = String.Empty
-                        If ListView1.Items.Item(mFlvFiles).ForeColor = Color.Red Then
+                        If ListView1.Items.Item(mIndex).ForeColor = Color.Red Then
                             mBadMedia = mBadMedia + 1
                             mUnkownMediaInfo = FormatString("Status") & " = Unknown Media Length!" & vbCrLf
                         End If
@@ -223,27 +223,27 @@ Partial Public Class BatchMediaInfoSupporter
 
                         Dim mOutputText As String = String.Empty
                         Dim mOutput As String = String.Empty
-                        For mFlvFiles As Integer = 0 To ListView1.Items.Count - 1
+                        For mIndex As Integer = 0 To ListView1.Items.Count - 1
 
                             ' Rows that fail this test are skipped entirely and add nothing to
                             ' mOutputText.
-                            If ListView1.Items.Item(mFlvFiles).ForeColor <> Color.Red _
-                                    AndAlso ListView1.Items.Item(mFlvFiles).ForeColor <> Color.Orange Then
+                            If ListView1.Items.Item(mIndex).ForeColor <> Color.Red _
+                                    AndAlso ListView1.Items.Item(mIndex).ForeColor <> Color.Orange Then
                                 ' mGoodMedia counts only the rows written and drives both the "no
                                 ' Good files" message and the suggested file name.
                                 mGoodMedia = mGoodMedia + 1
                                 'Assists the file name paths
-                                Dim mFile As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(11).Text
-                                Dim mFormat As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(1).Text
-                                Dim mCodec As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(2).Text
-                                Dim mDuration As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(3).Text
-                                Dim mBitrate As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(4).Text
-                                Dim mVideoFrameSize As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(5).Text
-                                Dim mFrameRate As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(6).Text
-                                Dim mAspectRatio As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(7).Text
-                                Dim mChannel As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(8).Text
-                                Dim mSamplingRate As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(9).Text
-                                Dim mFileSize As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(10).Text
+                                Dim mFile As String = ListView1.Items.Item(mIndex).SubItems.Item(11).Text
+                                Dim mFormat As String = ListView1.Items.Item(mIndex).SubItems.Item(1).Text
+                                Dim mCodec As String = ListView1.Items.Item(mIndex).SubItems.Item(2).Text
+                                Dim mDuration As String = ListView1.Items.Item(mIndex).SubItems.Item(3).Text
+                                Dim mBitrate As String = ListView1.Items.Item(mIndex).SubItems.Item(4).Text
+                                Dim mVideoFrameSize As String = ListView1.Items.Item(mIndex).SubItems.Item(5).Text
+                                Dim mFrameRate As String = ListView1.Items.Item(mIndex).SubItems.Item(6).Text
+                                Dim mAspectRatio As String = ListView1.Items.Item(mIndex).SubItems.Item(7).Text
+                                Dim mChannel As String = ListView1.Items.Item(mIndex).SubItems.Item(8).Text
+                                Dim mSamplingRate As String = ListView1.Items.Item(mIndex).SubItems.Item(9).Text
+                                Dim mFileSize As String = ListView1.Items.Item(mIndex).SubItems.Item(10).Text
 
                                 If mFile.Trim(" "c) <> String.Empty Then
                                     mFile = FormatString("File") & " = " & mFile & vbCrLf
@@ -393,27 +393,27 @@ Partial Public Class BatchMediaInfoSupporter
 
                             Dim mOutputText As String = String.Empty
                             Dim mOutput As String = String.Empty
-                            For mFlvFiles As Integer = 0 To ListView1.Items.Count - 1
+                            For mIndex As Integer = 0 To ListView1.Items.Count - 1
                                 ' Matches exactly the rows the "Good" branch leaves out, so "Good"
                                 ' and "Bad" together cover every row.
-                                If ListView1.Items.Item(mFlvFiles).ForeColor = Color.Red _
-                                    Or ListView1.Items.Item(mFlvFiles).ForeColor = Color.Orange Then
+                                If ListView1.Items.Item(mIndex).ForeColor = Color.Red _
+                                    Or ListView1.Items.Item(mIndex).ForeColor = Color.Orange Then
                                     ' mBadMedia counts only the rows written and drives the
                                     ' message and the suggested name, for example 2 rows give
                                     ' "BatchMediaInfoSupporter_2_BadMedia.txt".
                                     mBadMedia = mBadMedia + 1
                                     'Assists the file name paths
-                                    Dim mFile As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(11).Text
-                                    Dim mFormat As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(1).Text
-                                    Dim mCodec As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(2).Text
-                                    Dim mDuration As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(3).Text
-                                    Dim mBitrate As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(4).Text
-                                    Dim mVideoFrameSize As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(5).Text
-                                    Dim mFrameRate As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(6).Text
-                                    Dim mAspectRatio As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(7).Text
-                                    Dim mChannel As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(8).Text
-                                    Dim mSamplingRate As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(9).Text
-                                    Dim mFileSize As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(10).Text
+                                    Dim mFile As String = ListView1.Items.Item(mIndex).SubItems.Item(11).Text
+                                    Dim mFormat As String = ListView1.Items.Item(mIndex).SubItems.Item(1).Text
+                                    Dim mCodec As String = ListView1.Items.Item(mIndex).SubItems.Item(2).Text
+                                    Dim mDuration As String = ListView1.Items.Item(mIndex).SubItems.Item(3).Text
+                                    Dim mBitrate As String = ListView1.Items.Item(mIndex).SubItems.Item(4).Text
+                                    Dim mVideoFrameSize As String = ListView1.Items.Item(mIndex).SubItems.Item(5).Text
+                                    Dim mFrameRate As String = ListView1.Items.Item(mIndex).SubItems.Item(6).Text
+                                    Dim mAspectRatio As String = ListView1.Items.Item(mIndex).SubItems.Item(7).Text
+                                    Dim mChannel As String = ListView1.Items.Item(mIndex).SubItems.Item(8).Text
+                                    Dim mSamplingRate As String = ListView1.Items.Item(mIndex).SubItems.Item(9).Text
+                                    Dim mFileSize As String = ListView1.Items.Item(mIndex).SubItems.Item(10).Text
 
                                     If mFile.Trim(" "c) <> String.Empty Then
                                         mFile = FormatString("File") & " = " & mFile & vbCrLf
@@ -452,11 +452,11 @@ Partial Public Class BatchMediaInfoSupporter
                                     ' A row has one colour, so each block gets exactly one of
                                     ' these two Status lines.
                                     Dim mIncorrectExt As String = String.Empty
-                                    If ListView1.Items.Item(mFlvFiles).ForeColor = Color.Orange Then
+                                    If ListView1.Items.Item(mIndex).ForeColor = Color.Orange Then
                                         mIncorrectExt = FormatString("Status") & " = Incorrect Extension!" & vbCrLf
                                     End If
                                     Dim mUnkownMediaInfo As String = String.Empty
-                                    If ListView1.Items.Item(mFlvFiles).ForeColor = Color.Red Then
+                                    If ListView1.Items.Item(mIndex).ForeColor = Color.Red Then
                                         mUnkownMediaInfo = FormatString("Status") & " = Unknown Media Length!" & vbCrLf
                                     End If
 
@@ -595,19 +595,19 @@ Partial Public Class BatchMediaInfoSupporter
                             Dim mOutput As String = String.Empty
                             ' Rows are processed in list order. If two items share a file name,
                             ' the later one's report replaces the earlier one's.
-                            For mFlvFiles As Integer = 0 To ListView1.Items.Count - 1
+                            For mIndex As Integer = 0 To ListView1.Items.Count - 1
                                 'Assists the file name paths
-                                Dim mFile As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(11).Text
-                                Dim mFormat As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(1).Text
-                                Dim mCodec As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(2).Text
-                                Dim mDuration As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(3).Text
-                                Dim mBitrate As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(4).Text
-                                Dim mVideoFrameSize As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(5).Text
-                                Dim mFrameRate As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(6).Text
-                                Dim mAspectRatio As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(7).Text
-                                Dim mChannel As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(8).Text
-                                Dim mSamplingRate As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(9).Text
-                                Dim mFileSize As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(10).Text
+                                Dim mFile As String = ListView1.Items.Item(mIndex).SubItems.Item(11).Text
+                                Dim mFormat As String = ListView1.Items.Item(mIndex).SubItems.Item(1).Text
+                                Dim mCodec As String = ListView1.Items.Item(mIndex).SubItems.Item(2).Text
+                                Dim mDuration As String = ListView1.Items.Item(mIndex).SubItems.Item(3).Text
+                                Dim mBitrate As String = ListView1.Items.Item(mIndex).SubItems.Item(4).Text
+                                Dim mVideoFrameSize As String = ListView1.Items.Item(mIndex).SubItems.Item(5).Text
+                                Dim mFrameRate As String = ListView1.Items.Item(mIndex).SubItems.Item(6).Text
+                                Dim mAspectRatio As String = ListView1.Items.Item(mIndex).SubItems.Item(7).Text
+                                Dim mChannel As String = ListView1.Items.Item(mIndex).SubItems.Item(8).Text
+                                Dim mSamplingRate As String = ListView1.Items.Item(mIndex).SubItems.Item(9).Text
+                                Dim mFileSize As String = ListView1.Items.Item(mIndex).SubItems.Item(10).Text
 
                                 ' The report name must be built here, from the raw path, before
                                 ' the block below turns mFile into a labelled "File = ..." line.
@@ -654,12 +654,12 @@ Partial Public Class BatchMediaInfoSupporter
                                 ' In per-file mode mBadMedia is counted but only the Status lines
                                 ' are used; no name or message depends on the count.
                                 Dim mIncorrectExt As String = String.Empty
-                                If ListView1.Items.Item(mFlvFiles).ForeColor = Color.Orange Then
+                                If ListView1.Items.Item(mIndex).ForeColor = Color.Orange Then
                                     mBadMedia = mBadMedia + 1
                                     mIncorrectExt = FormatString("Status") & " = Incorrect Extension!" & vbCrLf
                                 End If
                                 Dim mUnkownMediaInfo As String = String.Empty
-                                If ListView1.Items.Item(mFlvFiles).ForeColor = Color.Red Then
+                                If ListView1.Items.Item(mIndex).ForeColor = Color.Red Then
                                     mBadMedia = mBadMedia + 1
                                     mUnkownMediaInfo = FormatString("Status") & " = Unknown Media Length!" & vbCrLf
                                 End If
@@ -759,24 +759,24 @@ Partial Public Class BatchMediaInfoSupporter
 
                                 Dim mOutputLoc As String = String.Empty
                                 Dim mOutput As String = String.Empty
-                                For mFlvFiles As Integer = 0 To ListView1.Items.Count - 1
+                                For mIndex As Integer = 0 To ListView1.Items.Count - 1
 
                                     ' Rows with Red or Orange colour produce no file in this mode.
-                                    If ListView1.Items.Item(mFlvFiles).ForeColor <> Color.Red _
-                                            AndAlso ListView1.Items.Item(mFlvFiles).ForeColor <> Color.Orange Then
+                                    If ListView1.Items.Item(mIndex).ForeColor <> Color.Red _
+                                            AndAlso ListView1.Items.Item(mIndex).ForeColor <> Color.Orange Then
                                         mGoodMedia = mGoodMedia + 1
                                         'Assists the file name paths
-                                        Dim mFile As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(11).Text
-                                        Dim mFormat As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(1).Text
-                                        Dim mCodec As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(2).Text
-                                        Dim mDuration As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(3).Text
-                                        Dim mBitrate As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(4).Text
-                                        Dim mVideoFrameSize As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(5).Text
-                                        Dim mFrameRate As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(6).Text
-                                        Dim mAspectRatio As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(7).Text
-                                        Dim mChannel As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(8).Text
-                                        Dim mSamplingRate As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(9).Text
-                                        Dim mFileSize As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(10).Text
+                                        Dim mFile As String = ListView1.Items.Item(mIndex).SubItems.Item(11).Text
+                                        Dim mFormat As String = ListView1.Items.Item(mIndex).SubItems.Item(1).Text
+                                        Dim mCodec As String = ListView1.Items.Item(mIndex).SubItems.Item(2).Text
+                                        Dim mDuration As String = ListView1.Items.Item(mIndex).SubItems.Item(3).Text
+                                        Dim mBitrate As String = ListView1.Items.Item(mIndex).SubItems.Item(4).Text
+                                        Dim mVideoFrameSize As String = ListView1.Items.Item(mIndex).SubItems.Item(5).Text
+                                        Dim mFrameRate As String = ListView1.Items.Item(mIndex).SubItems.Item(6).Text
+                                        Dim mAspectRatio As String = ListView1.Items.Item(mIndex).SubItems.Item(7).Text
+                                        Dim mChannel As String = ListView1.Items.Item(mIndex).SubItems.Item(8).Text
+                                        Dim mSamplingRate As String = ListView1.Items.Item(mIndex).SubItems.Item(9).Text
+                                        Dim mFileSize As String = ListView1.Items.Item(mIndex).SubItems.Item(10).Text
 
                                         ' Built from the raw path before mFile is relabelled, as
                                         ' in the "All" branch. Two good items with the same file
@@ -909,24 +909,24 @@ Partial Public Class BatchMediaInfoSupporter
 
                                     Dim mOutputLoc As String = String.Empty
                                     Dim mOutput As String = String.Empty
-                                    For mFlvFiles As Integer = 0 To ListView1.Items.Count - 1
+                                    For mIndex As Integer = 0 To ListView1.Items.Count - 1
                                         ' Same bad-row test as the single-file mode. Here no
                                         ' message appears when no row matches.
-                                        If ListView1.Items.Item(mFlvFiles).ForeColor = Color.Red _
-                                            Or ListView1.Items.Item(mFlvFiles).ForeColor = Color.Orange Then
+                                        If ListView1.Items.Item(mIndex).ForeColor = Color.Red _
+                                            Or ListView1.Items.Item(mIndex).ForeColor = Color.Orange Then
                                             mBadMedia = mBadMedia + 1
                                             'Assists the file name paths
-                                            Dim mFile As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(11).Text
-                                            Dim mFormat As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(1).Text
-                                            Dim mCodec As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(2).Text
-                                            Dim mDuration As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(3).Text
-                                            Dim mBitrate As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(4).Text
-                                            Dim mVideoFrameSize As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(5).Text
-                                            Dim mFrameRate As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(6).Text
-                                            Dim mAspectRatio As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(7).Text
-                                            Dim mChannel As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(8).Text
-                                            Dim mSamplingRate As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(9).Text
-                                            Dim mFileSize As String = ListView1.Items.Item(mFlvFiles).SubItems.Item(10).Text
+                                            Dim mFile As String = ListView1.Items.Item(mIndex).SubItems.Item(11).Text
+                                            Dim mFormat As String = ListView1.Items.Item(mIndex).SubItems.Item(1).Text
+                                            Dim mCodec As String = ListView1.Items.Item(mIndex).SubItems.Item(2).Text
+                                            Dim mDuration As String = ListView1.Items.Item(mIndex).SubItems.Item(3).Text
+                                            Dim mBitrate As String = ListView1.Items.Item(mIndex).SubItems.Item(4).Text
+                                            Dim mVideoFrameSize As String = ListView1.Items.Item(mIndex).SubItems.Item(5).Text
+                                            Dim mFrameRate As String = ListView1.Items.Item(mIndex).SubItems.Item(6).Text
+                                            Dim mAspectRatio As String = ListView1.Items.Item(mIndex).SubItems.Item(7).Text
+                                            Dim mChannel As String = ListView1.Items.Item(mIndex).SubItems.Item(8).Text
+                                            Dim mSamplingRate As String = ListView1.Items.Item(mIndex).SubItems.Item(9).Text
+                                            Dim mFileSize As String = ListView1.Items.Item(mIndex).SubItems.Item(10).Text
 
                                             ' Built before mFile is relabelled; the name rule is
                                             ' the same as in the other per-file branches.
@@ -969,11 +969,11 @@ Partial Public Class BatchMediaInfoSupporter
                                             ' Exactly one of these Status lines applies, because a
                                             ' row has a single colour.
                                             Dim mIncorrectExt As String = String.Empty
-                                            If ListView1.Items.Item(mFlvFiles).ForeColor = Color.Orange Then
+                                            If ListView1.Items.Item(mIndex).ForeColor = Color.Orange Then
                                                 mIncorrectExt = FormatString("Status") & " = Incorrect Extension!" & vbCrLf
                                             End If
                                             Dim mUnkownMediaInfo As String = String.Empty
-                                            If ListView1.Items.Item(mFlvFiles).ForeColor = Color.Red Then
+                                            If ListView1.Items.Item(mIndex).ForeColor = Color.Red Then
                                                 mUnkownMediaInfo = FormatString("Status") & " = Unknown Media Length!" & vbCrLf
                                             End If
 

@@ -426,7 +426,7 @@ Partial Public Class BatchMediaInfoSupporter
     ''' Remove, clear and save are disabled while media info is being gathered; opening a file's
     ''' location stays available.
     ''' </summary>
-    Private Sub ContextMenuStrip1_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip_Menu.Opening
+    Private Sub ContextMenuStrip_Menu_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip_Menu.Opening
         If BackgroundWorker_GettingMediaInfos.IsBusy = False Then
             RemoveFromListToolStripMenuItem.Enabled = True
             ClearListToolStripMenuItem.Enabled = True

@@ -18,7 +18,7 @@ Public Class CustomizableMenu
     Private Sub UpdateListViewInfos()
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Close.Click
+    Private Sub Button_Close_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Close.Click
         Me.Close()
     End Sub
 

@@ -61,7 +61,7 @@ Public Class Settings
 
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_ExcludeExt.CheckedChanged
+    Private Sub CheckBox_ExcludeExt_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_ExcludeExt.CheckedChanged
 
         ' Written at once, so it persists even if Escape follows.
         BatchMediaInfoSupporter.ExcludeExtensions = CheckBox_ExcludeExt.Checked
