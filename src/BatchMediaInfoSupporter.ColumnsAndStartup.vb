@@ -138,8 +138,7 @@ Partial Public Class BatchMediaInfoSupporter
     ''' </summary>
     Public Sub AutoResizeColumns()
         If CheckBox_AutoResize.Checked AndAlso ListView1.Items.Count > 0 Then
-            Dim startIndex As Integer = 0
-            For i As Integer = startIndex To ListView1.Columns.Count - 1
+            For i As Integer = 0 To ListView1.Columns.Count - 1
                 If ListView1.Columns(i).Width <> 0 Then
                     ListView1.Columns(i).Width = -2
                 End If
@@ -410,7 +409,7 @@ Partial Public Class BatchMediaInfoSupporter
 
         Dim iniFilePath As String = My.Application.Info.DirectoryPath & "\BatchMediaInfoSupporter.ini"
         Try
-            Dim text As String = CType(IniClass.INIRead(iniFilePath, INISection, ChkBox.Name), String)
+            Dim text As String = IniClass.INIRead(iniFilePath, INISection, ChkBox.Name)
             If text Then
                 ChkBox.Checked = True
             Else
@@ -446,7 +445,7 @@ Partial Public Class BatchMediaInfoSupporter
         Try
 
             Dim iniFilePath As String = My.Application.Info.DirectoryPath & "\BatchMediaInfoSupporter.ini"
-            Dim text As String = CType(IniClass.INIRead(iniFilePath, INISection, RadButton.Name), String)
+            Dim text As String = IniClass.INIRead(iniFilePath, INISection, RadButton.Name)
             If text Then
                 RadButton.Checked = True
             Else

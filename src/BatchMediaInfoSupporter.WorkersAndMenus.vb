@@ -11,10 +11,6 @@ Imports System.ComponentModel
 Partial Public Class BatchMediaInfoSupporter
     Inherits System.Windows.Forms.Form
 
-#Region "Variables - Fields"
-
-#End Region
-
     ''' <summary>
     ''' A click on a new column always sorts ascending, and each further click on the same column
     ''' flips the direction. The arrow in the header text is the only record of the direction. The
@@ -447,10 +443,9 @@ Partial Public Class BatchMediaInfoSupporter
         Dim BadFiles As Integer = 0
         Dim temp As String = ""
         Dim GroupElement As String = ""
-        Dim z As Integer = 0
 
         If ListView1.SelectedItems.Count > 0 Then
-            For i As Integer = z To ListView1.SelectedItems.Count - 1
+            For i As Integer = 0 To ListView1.SelectedItems.Count - 1
                 Dim FileComplete As String = ListView1.SelectedItems(i).SubItems.Item(11).Text
                 Dim Format As String = ListView1.SelectedItems(i).SubItems.Item(1).Text
                 Dim Codec As String = ListView1.SelectedItems(i).SubItems.Item(2).Text
